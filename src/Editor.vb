@@ -863,7 +863,7 @@ NFound:
     Private Sub txtSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         'set output and go to next question
         'tossup
-        If questionIndex <= UBound(questions) Then
+        If questionIndex <= UBound(questions) Or (questionType = TOSSUPS And txtQuestion.Text <> "End of packet.") Then
             If questionType = TOSSUPS Then
 
                 If txtPrompt.Text <> "" Then

@@ -71,6 +71,18 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub SavesLastTossupThenAddsNothing()
+        Parse(TOSSUPS)
+        Save(3)
+        Dim saved = Output()
+        Assert.Equal(3, saved.Split(vbLf(0)).Length - 1)
+        Assert.EndsWith("Biology;;This enzyme cuts dna.;;Helicase" & vbLf, saved)
+        Assert.Equal("End of packet.", form.txtQuestion.Text)
+        Save(1)
+        Assert.Equal(saved, Output())
+    End Sub
+
+    <Fact>
     Public Sub GoesToNextQuestionWithoutSaving()
         Parse(TOSSUPS)
         form.cmdNoSave.PerformClick()
