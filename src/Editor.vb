@@ -923,6 +923,7 @@ NFound:
     End Sub
 
     Private Sub cmdCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopy.Click
+        txtOutput.SelectAll()
         txtOutput.Copy()
     End Sub
 

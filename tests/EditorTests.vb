@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
@@ -80,6 +81,15 @@ Public Class EditorTests
         Assert.Equal("End of packet.", form.txtQuestion.Text)
         Save(1)
         Assert.Equal(saved, Output())
+    End Sub
+
+    <Fact>
+    Public Sub CopiesWholeOutput()
+        Parse(TOSSUPS)
+        Save(2)
+        Clipboard.Clear()
+        form.cmdCopy.PerformClick()
+        Assert.Equal(form.txtOutput.Text, Clipboard.GetText())
     End Sub
 
     <Fact>
