@@ -601,10 +601,9 @@ Public Class Editor
             Next
 
             If bestQuestion = -1 Then
-                ' With the default list index 22 is "Miscellaneous", which has no keywords and is
-                ' reached only here. A custom list with fewer than 23 entries makes this
-                ' assignment throw.
-                lstCategories.SelectedIndex = 22
+                ' The list's last entry is taken; with the default list that is "Miscellaneous",
+                ' which has no keywords and is reached only here.
+                lstCategories.SelectedIndex = lstCategories.Items.Count - 1
             Else
                 lstCategories.SelectedIndex = bestQuestion
             End If

@@ -115,6 +115,14 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub SelectsLastCategoryOfShortListWhenNothingMatches()
+        WriteCategories("History;battle;president;king", "Literature;novel;poem;author")
+        Parse("1. Name this city.\par ANSWER: \ul Paris\ulnone\par ")
+        Assert.Equal("Name this city.;;", form.txtQuestion.Text)
+        Assert.Equal("Literature", form.lstCategories.SelectedItem)
+    End Sub
+
+    <Fact>
     Public Sub KeepsUserCategoryWithoutAutoMatch()
         form.Show()
         form.chkAutoMatch.Checked = False
