@@ -670,6 +670,7 @@ Public Class Editor
         Dim jCount As Integer
         Dim categoriesLoaded As Boolean
 
+        ClearCategories()
         iCount = 0
 
         categoriesLoaded = False

@@ -157,4 +157,17 @@ Public Class EditorTests
             Assert.Equal({"Art", "History"}, other.lstCategories.Items.Cast(Of String)())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ReloadReplacesCategoriesWithFileOrDefaults()
+        form.Show()
+        WriteCategories("Art;painter", "History;siege")
+        form.cmdCatReload.PerformClick()
+        Assert.Equal({"Art", "History"}, form.lstCategories.Items.Cast(Of String)())
+        Parse("1. The senator saw the siege.\par ANSWER: \ul Troy\ulnone\par ")
+        Assert.Equal("History", form.lstCategories.SelectedItem)
+        File.Delete(Path.Combine(dataDir, "categories.txt"))
+        form.cmdCatReload.PerformClick()
+        Assert.Equal(23, form.lstCategories.Items.Count)
+    End Sub
 End Class
