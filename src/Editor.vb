@@ -112,6 +112,7 @@ Public Class Editor
             cmdSave.Text = "Next Bonus Part"
             cmdNoSave.Text = "Skip Bonus"
             firstQuestion = True
+            maxBonusPart = 0
         End If
 
         'remove all parentheses from question text.  We'll put them in automatically later

@@ -123,6 +123,17 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub ParsingAgainMidBonusStartsAtFirstPart()
+        form.op51015.Checked = True
+        Parse(BONUSES, True)
+        Save(1)
+        Parse(BONUSES, True)
+        Assert.Equal("For ten points each, name these works." & vbLf & "This novel has a whale.", form.txtQuestion.Text.Replace(vbCr, ""))
+        Save(3)
+        Assert.Equal(FIRST_BONUS & vbLf, Output())
+    End Sub
+
+    <Fact>
     Public Sub KeepsUserCategoryWithoutAutoMatch()
         form.Show()
         form.chkAutoMatch.Checked = False
