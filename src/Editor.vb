@@ -118,8 +118,9 @@ Public Class Editor
         'remove all parentheses from question text.  We'll put them in automatically later
         txtPacket.Rtf = txtPacket.Rtf.Replace("(", "")
         ' The edits go through Rtf rather than Text because assigning Text would drop the
-        ' underline formatting that the answer scan reads later.
-        txtPacket.Rtf = txtPacket.Rtf.Replace(")", "")
+        ' underline formatting that the answer scan reads later. A ")" that delimits the question
+        ' number stays until the number is cut, then goes from the question lines.
+        If txtNumberFormat.Text <> ")" Then txtPacket.Rtf = txtPacket.Rtf.Replace(")", "")
         ' Square brackets survive only in bonus mode.
         If Not opBonus.Checked Then
             txtPacket.Rtf = txtPacket.Rtf.Replace("[", "")
@@ -354,7 +355,7 @@ Public Class Editor
                             realQuestion = questionNumber
                         End If
 
-                        realQuestion = realQuestion.Trim(CType(" ", Char))
+                        realQuestion = realQuestion.Trim(CType(" ", Char)).Replace(")", "")
                         ' Each non-blank line overwrites the slot, so only the last non-answer
                         ' line before an ANSWER line is kept as the question text.
                         questions(curQuestion) = realQuestion
@@ -388,7 +389,7 @@ Public Class Editor
                             realQuestion = questionNumber
                         End If
 
-                        realQuestion = realQuestion.Trim(CType(" ", Char))
+                        realQuestion = realQuestion.Trim(CType(" ", Char)).Replace(")", "")
                         ' "«" ends every piece of a bonus: the lead-in, then each part and its
                         ' answer. nextQuestion splits on it.
                         questions(curQuestion) = realQuestion + "«"
@@ -467,7 +468,7 @@ Public Class Editor
                     Else
 
                         If questionNumber.Length > 0 Then
-                            questions(curQuestion) += questionNumber + "«"
+                            questions(curQuestion) += questionNumber.Replace(")", "") + "«"
                         Else
                             ' A blank line ends the current bonus; further blank lines are ignored
                             ' because onNumber is then False.

@@ -102,6 +102,22 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub DropsParenthesisAfterQuestionNumber()
+        form.txtNumberFormat.Text = ")"
+        form.txtAnswerFormat.Text = "Answer:"
+        Parse("1) This painter (*) made the Mona Lisa in Italy.\par Answer: \ul Leonardo\ulnone  da Vinci\par " &
+              "2) This composer wrote a symphony called Eroica.\par Answer: \ul Beethoven\ulnone\par ")
+        Assert.Equal("This painter  made the Mona Lisa in Italy.;;", form.txtQuestion.Text)
+        Assert.Equal("Leonardo (da) (Vinci)", form.txtAnswer.Text)
+        form.cmdNoSave.PerformClick()
+        Save(1)
+        Assert.Equal("Music;;This composer wrote a symphony called Eroica.;;Beethoven" & vbLf, Output())
+        form.txtAnswerFormat.Text = "ANSWER:"
+        Parse(BONUSES.Replace("1.", "1)").Replace("2.", "2)").Replace("whale.", "whale (*)."), True)
+        Assert.Equal("For ten points each, name these works." & vbLf & "This novel has a whale .", form.txtQuestion.Text.Replace(vbCr, ""))
+    End Sub
+
+    <Fact>
     Public Sub SavesWholeBonusWithScoringFormat()
         form.op51015.Checked = True
         Parse(BONUSES, True)
