@@ -99,6 +99,20 @@ Public Class Editor
         Englishizer = GoodText
     End Function
 
+    ''' <summary>
+    ''' Replaces findText in the packet box's text through the selection, which keeps the
+    ''' underlining; in the Rtf markup a non-ASCII character is escaped and would not match.
+    ''' </summary>
+    Private Sub ReplaceInPacket(ByVal findText As String, ByVal replaceText As String)
+        Dim position As Integer
+        position = txtPacket.Text.IndexOf(findText, StringComparison.Ordinal)
+        While position >= 0
+            txtPacket.Select(position, findText.Length)
+            txtPacket.SelectedText = replaceText
+            position = txtPacket.Text.IndexOf(findText, position + replaceText.Length, StringComparison.Ordinal)
+        End While
+    End Sub
+
     Private Sub txtParse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtParse.Click
         'get question type (tossup or bonus)
         If opTossup.Checked Then
@@ -126,43 +140,46 @@ Public Class Editor
             txtPacket.Rtf = txtPacket.Rtf.Replace("[", "")
             txtPacket.Rtf = txtPacket.Rtf.Replace("]", "")
         End If
-        txtPacket.Rtf = txtPacket.Rtf.Replace("*", "")
+        ' A "*" that marks an RTF destination, as in "{\*\generator ...}", stays.
+        txtPacket.Rtf = System.Text.RegularExpressions.Regex.Replace(txtPacket.Rtf, "(?<!\{\\)\*", "")
         ' Characters 0 and 1 of lblSmartQuotes become a straight double quote and characters 2 and
         ' 3 an apostrophe, so the label must hold at least four characters or Substring throws.
-        txtPacket.Rtf = txtPacket.Rtf.Replace(lblSmartQuotes.Text.Substring(0, 1), """")
-        txtPacket.Rtf = txtPacket.Rtf.Replace(lblSmartQuotes.Text.Substring(1, 1), """")
-        txtPacket.Rtf = txtPacket.Rtf.Replace(lblSmartQuotes.Text.Substring(2, 1), "'")
-        txtPacket.Rtf = txtPacket.Rtf.Replace(lblSmartQuotes.Text.Substring(3, 1), "'")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("à", "a")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("á", "a")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("â", "a")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ã", "a")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ä", "a")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("å", "a")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("æ", "ae")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ç", "c")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("è", "e")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("é", "e")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ê", "e")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ë", "e")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ì", "i")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("í", "i")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("î", "i")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ï", "i")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ñ", "n")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ò", "o")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ó", "o")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ô", "o")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("õ", "o")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ö", "o")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ù", "u")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ú", "u")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("û", "u")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ü", "u")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ý", "y")
-        txtPacket.Rtf = txtPacket.Rtf.Replace("ÿ", "y")
-        ' This runs over the whole RTF markup as well as the visible text.
-        txtPacket.Rtf = Englishizer(txtPacket.Rtf)
+        ReplaceInPacket(lblSmartQuotes.Text.Substring(0, 1), """")
+        ReplaceInPacket(lblSmartQuotes.Text.Substring(1, 1), """")
+        ReplaceInPacket(lblSmartQuotes.Text.Substring(2, 1), "'")
+        ReplaceInPacket(lblSmartQuotes.Text.Substring(3, 1), "'")
+        ReplaceInPacket("à", "a")
+        ReplaceInPacket("á", "a")
+        ReplaceInPacket("â", "a")
+        ReplaceInPacket("ã", "a")
+        ReplaceInPacket("ä", "a")
+        ReplaceInPacket("å", "a")
+        ReplaceInPacket("æ", "ae")
+        ReplaceInPacket("ç", "c")
+        ReplaceInPacket("è", "e")
+        ReplaceInPacket("é", "e")
+        ReplaceInPacket("ê", "e")
+        ReplaceInPacket("ë", "e")
+        ReplaceInPacket("ì", "i")
+        ReplaceInPacket("í", "i")
+        ReplaceInPacket("î", "i")
+        ReplaceInPacket("ï", "i")
+        ReplaceInPacket("ñ", "n")
+        ReplaceInPacket("ò", "o")
+        ReplaceInPacket("ó", "o")
+        ReplaceInPacket("ô", "o")
+        ReplaceInPacket("õ", "o")
+        ReplaceInPacket("ö", "o")
+        ReplaceInPacket("ù", "u")
+        ReplaceInPacket("ú", "u")
+        ReplaceInPacket("û", "u")
+        ReplaceInPacket("ü", "u")
+        ReplaceInPacket("ý", "y")
+        ReplaceInPacket("ÿ", "y")
+        ' Englishizer then changes each remaining accented letter of the text.
+        For Each letter As Char In txtPacket.Text
+            If Englishizer(letter) <> letter Then ReplaceInPacket(letter, Englishizer(letter))
+        Next
         ' Text is read only after every replacement, so offsets found in it by IndexOf line up
         ' with the positions later passed to txtPacket.Select.
         Dim newText As String = txtPacket.Text
@@ -250,9 +267,9 @@ Public Class Editor
                     curStart = txtPacket.Text.IndexOf(allLines(iCount))
 
                     ' Skips the format text and the one character after it, normally a space:
-                    ' "ANSWER: Paris" with "ANSWER:" gives "Paris". An answer line needs at least
-                    ' one character after the format text.
-                    curAnswer = allLines(iCount).Substring(txtAnswerFormat.Text.Length + 1)
+                    ' "ANSWER: Paris" with "ANSWER:" gives "Paris". A line of only the format text
+                    ' gives an empty answer.
+                    curAnswer = Mid(allLines(iCount), txtAnswerFormat.Text.Length + 2)
                     'we add one to start point for question number
                     curStart += txtAnswerFormat.Text.Length + 1
                     sigAnswer = ""
@@ -317,7 +334,7 @@ Public Class Editor
                     sigAnswer = sigAnswer.Trim(CType(" ", Char))
                     ' Alternatives become "|": "Paris (or) Lutetia" with "or" not underlined
                     ' becomes "Paris|Lutetia".
-                    sigAnswer = sigAnswer.Replace(" (OR ) ", "|")
+                    sigAnswer = sigAnswer.Replace(" (OR) ", "|")
                     sigAnswer = sigAnswer.Replace(" (or) ", "|")
                     ' This has to run before the bare ";" replacement, otherwise "(;)" would end
                     ' up as "(|)".
@@ -381,10 +398,9 @@ Public Class Editor
                         questionStart = questionNumber.IndexOf(txtNumberFormat.Text)
 
                         If questionStart <> -1 Then
-                            ' Skips the delimiter plus one more character, which assumes a
-                            ' one-character delimiter followed by a space: "3. For ten points
-                            ' each" gives "For ten points each".
-                            realQuestion = questionNumber.Substring(questionStart + 2)
+                            ' As for tossups, everything up to and including the delimiter is
+                            ' dropped: "3. For ten points each" gives "For ten points each".
+                            realQuestion = questionNumber.Substring(questionStart + Len(txtNumberFormat.Text))
                         Else
                             realQuestion = questionNumber
                         End If
@@ -408,7 +424,7 @@ Public Class Editor
                         idealPosition = txtPacket.Text.IndexOf(allLines(iCount))
 
                         ' Same offset rule as for tossups: format text plus one character.
-                        curAnswer = allLines(iCount).Substring(txtAnswerFormat.Text.Length + 1)
+                        curAnswer = Mid(allLines(iCount), txtAnswerFormat.Text.Length + 2)
                         'we add one to start point for question number
                         idealPosition += txtAnswerFormat.Text.Length + 1
 
@@ -456,7 +472,7 @@ Public Class Editor
                         End If
 
                         sigAnswer = sigAnswer.Trim(CType(" ", Char))
-                        sigAnswer = sigAnswer.Replace(" (OR ) ", "|")
+                        sigAnswer = sigAnswer.Replace(" (OR) ", "|")
                         sigAnswer = sigAnswer.Replace(" (or) ", "|")
                         sigAnswer = sigAnswer.Replace("(;)", "|")
                         sigAnswer = sigAnswer.Replace(";", "|")
@@ -697,6 +713,7 @@ Public Class Editor
                 keepGoing = False
             End If
         End While
+        loadReader.Close()
 
         ' An empty file, or one starting with a blank line, falls back to the defaults.
         If Not categoriesLoaded Then
@@ -710,6 +727,7 @@ Public Class Editor
 
         'no categories file found.  Load defaults
 NFound:
+        If loadReader IsNot Nothing Then loadReader.Close()
         SetDefaultCategories()
         Exit Sub
     End Sub

@@ -59,6 +59,10 @@ Public Class EditorTests
         Assert.Equal("This president won the civil war.;;", form.txtQuestion.Text)
         Assert.Equal("Paris(,) (France)", form.txtAnswer.Text)
         Assert.Equal("United States History", form.lstCategories.SelectedItem)
+        Assert.StartsWith("1. This president", form.txtPacket.Text)
+        Parse("1. This \'c9cole caf\'e9 sells cr\'eape.\par ANSWER: \ul Caf\'e9\ulnone  na\'efve\par ")
+        Assert.Equal("Cafe (naive)", form.txtAnswer.Text)
+        Assert.Equal("1. This Ecole cafe sells crepe.", form.txtPacket.Lines(0))
     End Sub
 
     <Fact>
@@ -128,6 +132,8 @@ Public Class EditorTests
         Assert.Equal(FIRST_BONUS & vbLf, Output())
         Assert.Equal("For ten points each, name these elements." & vbLf & "It is H.", form.txtQuestion.Text.Replace(vbCr, ""))
         Assert.Equal("Chemistry", form.lstCategories.SelectedItem)
+        Parse(BONUSES.Replace("1. ", ""), True)
+        Assert.Equal("Moby (Dick)", form.txtAnswer.Text)
     End Sub
 
     <Fact>
