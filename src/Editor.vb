@@ -192,7 +192,6 @@ Public Class Editor
 
         Dim iCount As Integer
         Dim lowercaseLine, aftertrimLine As String
-        Dim line As String
         Dim curStart As Integer
         Dim lcAnswerFormat As String
         Dim inAnswer As Boolean
@@ -237,17 +236,11 @@ Public Class Editor
         Dim sigAnswer As String
 
         Dim questionNumber As String
-        Dim prevQuestionNumber As Integer
-        Dim questionInt As Integer
-        Dim aftertrimQuestion As String
         Dim questionStart As Integer
         Dim answerChar As String
-        Dim afterDelimiter As String
         Dim idealPosition As Integer
         Dim realPosition As Integer
-        Dim sectionUnderlined As Boolean
-        Dim hypotheticalQuestion, realQuestion As String
-        Dim relativeStart As Integer
+        Dim realQuestion As String
 
         If questionType = TOSSUPS Then
             'could have prelude.  FIND IT (anything ending with a colon after something else)
@@ -510,7 +503,6 @@ Public Class Editor
     ''' </summary>
     Private Sub nextQuestion()
 
-        Dim sigPrompt As String
         Dim bonusCategory As Boolean
         bonusCategory = False
 
@@ -524,7 +516,6 @@ Public Class Editor
         Dim bestMatch As Integer
 
         Dim bonusQuestions() As String
-        Dim ia, iq As Integer
 
         If questionIndex <= UBound(questions) Then
             If questionType = TOSSUPS Then
