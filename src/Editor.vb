@@ -249,7 +249,7 @@ Public Class Editor
 
             For iCount = 0 To UBound(allLines)
                 ' Only spaces are trimmed; tabs or a carriage return at a line end stay in place.
-                allLines(iCount) = allLines(iCount).Trim(CType(" ", Char))  'eliminate spaces before and after
+                allLines(iCount) = allLines(iCount).Trim(" "c)  'eliminate spaces before and after
                 allLines(iCount) = Englishizer(allLines(iCount))
                 lowercaseLine = allLines(iCount).ToLower
                 If lowercaseLine.StartsWith(lcAnswerFormat) Then
@@ -324,7 +324,7 @@ Public Class Editor
                         If sigAnswer.Substring(sigAnswer.Length - 1) <> ")" Then sigAnswer += ")"
                     End If
 
-                    sigAnswer = sigAnswer.Trim(CType(" ", Char))
+                    sigAnswer = sigAnswer.Trim(" "c)
                     ' Alternatives become "|": "Paris (or) Lutetia" with "or" not underlined
                     ' becomes "Paris|Lutetia".
                     sigAnswer = sigAnswer.Replace(" (OR) ", "|")
@@ -350,7 +350,7 @@ Public Class Editor
                     curQuestion += 1
                 Else
                     'add as a part of the question IF the line isn't simply a blank filler, as often used between questions
-                    questionNumber = allLines(iCount).Trim(CType(" ", Char))
+                    questionNumber = allLines(iCount).Trim(" "c)
                     If questionNumber.Length > 0 Then
                         'strip whitespace and get question number.  assume we can add this question as a string
                         'in this case, we add from the first position of the character found.  DONT ADd one.
@@ -365,7 +365,7 @@ Public Class Editor
                             realQuestion = questionNumber
                         End If
 
-                        realQuestion = realQuestion.Trim(CType(" ", Char)).Replace(")", "")
+                        realQuestion = realQuestion.Trim(" "c).Replace(")", "")
                         ' Each non-blank line overwrites the slot, so only the last non-answer
                         ' line before an ANSWER line is kept as the question text.
                         questions(curQuestion) = realQuestion
@@ -380,11 +380,11 @@ Public Class Editor
             Dim onNumber As Boolean
             onNumber = False
             For iCount = 0 To UBound(allLines)
-                allLines(iCount) = allLines(iCount).Trim(CType(" ", Char))
+                allLines(iCount) = allLines(iCount).Trim(" "c)
                 lowercaseLine = allLines(iCount).ToLower()
 
                 'strip whitespace and get question number
-                questionNumber = allLines(iCount).Trim(CType(" ", Char))
+                questionNumber = allLines(iCount).Trim(" "c)
                 'observe first padding character to see whether we're on a new line for the next question
                 If Not onNumber Then
                     If questionNumber.Length > 0 Then
@@ -398,7 +398,7 @@ Public Class Editor
                             realQuestion = questionNumber
                         End If
 
-                        realQuestion = realQuestion.Trim(CType(" ", Char)).Replace(")", "")
+                        realQuestion = realQuestion.Trim(" "c).Replace(")", "")
                         ' "«" ends every piece of a bonus: the lead-in, then each part and its
                         ' answer. nextQuestion splits on it.
                         questions(curQuestion) = realQuestion + "«"
@@ -464,7 +464,7 @@ Public Class Editor
                             If sigAnswer.Substring(sigAnswer.Length - 1) <> ")" Then sigAnswer += ")"
                         End If
 
-                        sigAnswer = sigAnswer.Trim(CType(" ", Char))
+                        sigAnswer = sigAnswer.Trim(" "c)
                         sigAnswer = sigAnswer.Replace(" (OR) ", "|")
                         sigAnswer = sigAnswer.Replace(" (or) ", "|")
                         sigAnswer = sigAnswer.Replace("(;)", "|")
