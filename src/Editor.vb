@@ -512,7 +512,7 @@ Public Class Editor
         Dim catIter As Integer
         Dim wordIter As Integer
         Dim matchword As String
-        Dim bestQuestion As Integer
+        Dim bestCategory As Integer
         Dim bestMatch As Integer
 
         Dim bonusQuestions() As String
@@ -598,23 +598,23 @@ Public Class Editor
             Next
 
             bestMatch = 0
-            bestQuestion = -1
+            bestCategory = -1
 
             For qIter = 0 To UBound(matches)
-                ' Strict > keeps the earliest category on a tie and leaves bestQuestion at -1 when
+                ' Strict > keeps the earliest category on a tie and leaves bestCategory at -1 when
                 ' nothing matched.
                 If matches(qIter) > bestMatch Then
                     bestMatch = matches(qIter)
-                    bestQuestion = qIter
+                    bestCategory = qIter
                 End If
             Next
 
-            If bestQuestion = -1 Then
+            If bestCategory = -1 Then
                 ' The list's last entry is taken; with the default list that is "Miscellaneous",
                 ' which has no keywords and is reached only here.
                 lstCategories.SelectedIndex = lstCategories.Items.Count - 1
             Else
-                lstCategories.SelectedIndex = bestQuestion
+                lstCategories.SelectedIndex = bestCategory
             End If
         End If
 
@@ -633,16 +633,16 @@ Public Class Editor
         icount = 0
         Dim startPoint As Integer
         startPoint = 0
-        Dim qn As Integer
+        Dim position As Integer
         Dim gonext As Boolean
 
         gonext = True
 
         While gonext
-            qn = org.IndexOf(matcher, startPoint)
-            If qn >= 0 Then
+            position = org.IndexOf(matcher, startPoint)
+            If position >= 0 Then
                 icount += 1
-                startPoint = qn + 1
+                startPoint = position + 1
             Else
                 gonext = False
             End If
@@ -842,13 +842,13 @@ NFound:
     End Sub
 
     ''' <summary>
-    ''' The parameter shadows the categories field; only row index of matchWords is written. A word
-    ''' listed twice in a row, such as "radiation" for Physics, counts twice when matching.
+    ''' Only row index of matchWords is written. A word listed twice in a row, such as "radiation"
+    ''' for Physics, counts twice when matching.
     ''' </summary>
-    Private Sub LoadCategoryMappings(ByVal categories As String, ByVal index As Integer)
+    Private Sub LoadCategoryMappings(ByVal keywords As String, ByVal index As Integer)
         Dim iter As Integer
         Dim allwords() As String
-        allwords = Split(categories, ";")
+        allwords = Split(keywords, ";")
         For iter = 0 To UBound(allwords)
             matchWords(index, iter) = allwords(iter)
         Next
