@@ -618,10 +618,6 @@ Public Class Editor
             End If
         End If
 
-        '1. COUNT instances of each category
-
-        '2. pick highest count, go
-
     End Sub
 
     ''' <summary>
