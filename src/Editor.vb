@@ -509,7 +509,6 @@ Public Class Editor
         Dim lowerQuestion As String
         Dim matches() As Integer
         Dim qIter As Integer
-        Dim catIter As Integer
         Dim wordIter As Integer
         Dim matchword As String
         Dim bestCategory As Integer
@@ -581,11 +580,6 @@ Public Class Editor
             ' because both are filled in order and this scan stops at the first empty name.
             For qIter = 0 To UBound(categories)
                 If categories(qIter) = "" Then Exit For
-                'breakpoint
-                If qIter = 6 Then
-                    catIter = 2 'for debugging purposes
-
-                End If
                 For wordIter = 0 To matchWords.GetUpperBound(1)
                     If matchWords(qIter, wordIter) = "" Then
                         Exit For
